@@ -109,7 +109,7 @@ Public Class Form
         Label1.Refresh()
         Control.CheckForIllegalCrossThreadCalls = bChecking
         Dim parentdir As String = Application.ExecutablePath
-        parentdir = parentdir.Remove(parentdir.LastIndexOf("\"))
+        parentdir = parentdir.Remove(parentdir.LastIndexOf(IO.Path.DirectorySeparatorChar))
         Try
             Dim evvofenserverarchivefileloc As Object = parentdir & "\Resources\Evvofen.zip"
             If IO.File.Exists(evvofenserverarchivefileloc) Then
