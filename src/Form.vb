@@ -103,11 +103,10 @@ Public Class Form
             e.Cancel = True
             Exit Sub
         End If
-        Dim bChecking As Boolean = Control.CheckForIllegalCrossThreadCalls
-        Control.CheckForIllegalCrossThreadCalls = False
-        Label1.Text = "Installing Evvofen"
-        Label1.Refresh()
-        Control.CheckForIllegalCrossThreadCalls = bChecking
+        Label1.Invoke(Sub()
+                          Label1.Text = "Installing Evvofen"
+                          Label1.Refresh()
+                      End Sub)
         Dim parentdir As String = Application.ExecutablePath
         parentdir = parentdir.Remove(parentdir.LastIndexOf(IO.Path.DirectorySeparatorChar))
         Try
@@ -120,7 +119,7 @@ Public Class Form
                 Exit Sub
             End If
         Catch ex As Exception
-            MsgBox("Setup is corrupt. Please reload setup and restart.", 0 + MsgBoxStyle.Exclamation, "Setup - Evvofen")
+            MsgBox("Setup is corrupt. Please reload setup and restart." & vbCrLf & ex.Message, 0 + MsgBoxStyle.Exclamation, "Setup - Evvofen")
             e.Cancel = True
             Exit Sub
         End Try
@@ -138,7 +137,7 @@ Public Class Form
     End Sub
 
     Private Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        If e.Cancelled = True Then
+        If e.Cancelled = True OrElse e.Error IsNot Nothing Then
             Me.Close()
             clean()
         Else

@@ -117,15 +117,8 @@ Public Class FormTests
         Assert.True(form.IsDisposed)
     End Sub
 
-    <Fact>
-    Sub InstallUnpacksServerAndClientAndStartsTheClientSetup()
-        Dim served As String = NewFolder()
-        IO.File.WriteAllText(IO.Path.Combine(served, "setup.inf"), "")
-        Using zip As ZipArchive = ZipFile.Open(IO.Path.Combine(served, "evvofen.zip"), ZipArchiveMode.Create)
-            zip.CreateEntryFromFile("setup.exe", "setup.exe")
-        End Using
-        Dim log As String = IO.Path.Combine(IO.Path.GetTempPath(), "evvofen-setup.log")
-        IO.File.Delete(log)
+    'Installs from the served folder with the Evvofen server's archive beside the program, then takes the archive away.
+    Private Sub InstallBesideTheServerArchive(ByVal served As String)
         Dim resources As String = IO.Path.Combine(IO.Path.GetDirectoryName(Application.ExecutablePath), "Resources")
         IO.Directory.CreateDirectory(resources)
         IO.File.Copy(MakeArchive("EvvofenServer.txt"), IO.Path.Combine(resources, "Evvofen.zip"), True)
@@ -137,6 +130,18 @@ Public Class FormTests
         Finally
             IO.File.Delete(IO.Path.Combine(resources, "Evvofen.zip"))
         End Try
+    End Sub
+
+    <Fact>
+    Sub InstallUnpacksServerAndClientAndStartsTheClientSetup()
+        Dim served As String = NewFolder()
+        IO.File.WriteAllText(IO.Path.Combine(served, "setup.inf"), "")
+        Using zip As ZipArchive = ZipFile.Open(IO.Path.Combine(served, "evvofen.zip"), ZipArchiveMode.Create)
+            zip.CreateEntryFromFile("setup.exe", "setup.exe")
+        End Using
+        Dim log As String = IO.Path.Combine(IO.Path.GetTempPath(), "evvofen-setup.log")
+        IO.File.Delete(log)
+        InstallBesideTheServerArchive(served)
         Assert.True(IO.File.Exists("c:/evvofen/EvvofenServer.txt"))
         Assert.True(IO.File.Exists(IO.Path.Combine(qsetupdir, "evvofen", "setup.exe")))
         Assert.False(IO.File.Exists(IO.Path.Combine(qsetupdir, "evvofen.zip")))
@@ -158,5 +163,14 @@ Public Class FormTests
         End Using
         Assert.False(IO.Directory.Exists(IO.Path.Combine(qsetupdir, "evvofen")))
         Assert.False(IO.Directory.Exists("c:/evvofen"))
+    End Sub
+
+    <Fact>
+    Sub InstallWithABrokenClientArchiveClosesAndStartsNoSetup()
+        Dim served As String = NewFolder()
+        IO.File.WriteAllText(IO.Path.Combine(served, "setup.inf"), "")
+        IO.File.WriteAllText(IO.Path.Combine(served, "evvofen.zip"), "not an archive")
+        InstallBesideTheServerArchive(served)
+        Assert.False(IO.Directory.Exists(IO.Path.Combine(qsetupdir, "evvofen")))
     End Sub
 End Class
