@@ -5,7 +5,7 @@ Public Class Form
             My.Computer.FileSystem.DeleteDirectory(qsetupdir, FileIO.DeleteDirectoryOption.DeleteAllContents)
         End If
     End Sub
-    Function ConfirmCancel()
+    Function ConfirmCancel() As MsgBoxResult
         Dim msg As String = "Are you sure you want to cancel evvofen installation. "
         Return MsgBox(msg, MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "Setup - Evvofen")
     End Function
@@ -15,7 +15,7 @@ Public Class Form
     End Sub
 
     Private Sub P1cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles P1cancel.Click
-        If ConfirmCancel() = 1 Then
+        If ConfirmCancel() = MsgBoxResult.Ok Then
             clean()
             Me.Close()
         End If
@@ -36,7 +36,7 @@ Public Class Form
     End Sub
 
     Private Sub P2cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles P2cancel.Click
-        If ConfirmCancel() = 1 Then
+        If ConfirmCancel() = MsgBoxResult.Ok Then
             clean()
             Me.Close()
         End If
@@ -65,7 +65,7 @@ Public Class Form
     End Sub
 
     Private Sub P3cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles P3cancel.Click
-        If ConfirmCancel() = 1 Then
+        If ConfirmCancel() = MsgBoxResult.Ok Then
             clean()
             Me.Close()
         End If
@@ -114,12 +114,12 @@ Public Class Form
             If IO.File.Exists(evvofenserverarchivefileloc) Then
                 install.InstallevvofenServer(evvofenserverarchivefileloc)
             Else
-                MsgBox("Setup is corrupt. Please reload setup and restart", 0 + MsgBoxStyle.Exclamation, "Setup - Evvofen")
+                MsgBox("Setup is corrupt. Please reload setup and restart", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Setup - Evvofen")
                 e.Cancel = True
                 Exit Sub
             End If
         Catch ex As Exception
-            MsgBox("Setup is corrupt. Please reload setup and restart." & vbCrLf & ex.Message, 0 + MsgBoxStyle.Exclamation, "Setup - Evvofen")
+            MsgBox("Setup is corrupt. Please reload setup and restart." & vbCrLf & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Setup - Evvofen")
             e.Cancel = True
             Exit Sub
         End Try
