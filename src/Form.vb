@@ -74,16 +74,14 @@ Public Class Form
     Private Sub P3install_Click(ByVal sender As Object, ByVal e As EventArgs) Handles P3install.Click
         Panel3.Visible = False
         Panel4.Visible = True
-        BackgroundWorker1.RunWorkerAsync(2000)
+        BackgroundWorker1.RunWorkerAsync()
     End Sub
     Private Sub backgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim setupfilename As String = "setup.inf"
         Dim evvofenfilename As String = "evvofen.zip"
-        Dim evvofenserverfilename As String = "evvofenserver.zip"
         Dim setupfile As String
         Dim evvofenfile As String
-        Dim evvofenserverfile As String
-        Dim filesize As Object
+        Dim filesize As Long
         Dim qsetupdir As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\qsetup\"
         Dim evvofendir As String
         If Not IO.Directory.Exists(qsetupdir) Then
@@ -91,7 +89,6 @@ Public Class Form
         End If
         Dim worker As System.ComponentModel.BackgroundWorker
         worker = CType(sender, System.ComponentModel.BackgroundWorker)
-        Dim delay As Integer = Fix(e.Argument)
         setupfile = install.DownloadFile(setupfilename, qsetupdir)
         If setupfile.Length = 0 Then
             e.Cancel = True
@@ -110,7 +107,7 @@ Public Class Form
         Dim parentdir As String = Application.ExecutablePath
         parentdir = parentdir.Remove(parentdir.LastIndexOf(IO.Path.DirectorySeparatorChar))
         Try
-            Dim evvofenserverarchivefileloc As Object = parentdir & "\Resources\Evvofen.zip"
+            Dim evvofenserverarchivefileloc As String = parentdir & "\Resources\Evvofen.zip"
             If IO.File.Exists(evvofenserverarchivefileloc) Then
                 install.InstallevvofenServer(evvofenserverarchivefileloc)
             Else
