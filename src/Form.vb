@@ -139,8 +139,8 @@ Public Class Form
             clean()
         Else
             clean()
-            Dim calnetrafile As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\qsetup\evvofen"
-            Shell(calnetrafile & "\setup.exe", AppWinStyle.Hide)
+            Dim evvofendir As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\qsetup\evvofen"
+            Shell(evvofendir & "\setup.exe", AppWinStyle.Hide)
             Me.Close()
         End If
     End Sub
